@@ -1,0 +1,5 @@
+Imports System.Windows
+
+Partial Public Class Application
+    Inherits System.Windows.Application
+End Class

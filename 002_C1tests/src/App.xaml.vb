@@ -1,0 +1,6 @@
+Imports System.Windows
+
+Public Partial Class Application
+    Inherits System.Windows.Application
+
+End Class
