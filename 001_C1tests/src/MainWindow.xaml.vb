@@ -3,30 +3,16 @@ Imports System.ComponentModel.DataAnnotations
 Imports System.Runtime.CompilerServices
 Imports System.Windows
 
-Public Class MainWindow
+Partial Public Class MainWindow
 
 End Class
-Public Class Test
-    Implements INotifyPropertyChanged
+Partial Public Class Test
     Public Sub Export()
     End Sub
-
-    Public Event PropertyChanged As PropertyChangedEventHandler Implements INotifyPropertyChanged.PropertyChanged
 
     Public ReadOnly Property Names As New System.Collections.ObjectModel.ObservableCollection(Of Name)
 
     Public Property Name As Name = New Name() With {.FirstName = "Joe", .LastName = "Smith"}
-
-    ''' <summary>
-    ''' The attribute finds ValidationTest by name on Test, so renaming that method breaks
-    ''' validation; it must stay Public Shared.
-    ''' </summary>
-    <CustomValidation(GetType(Test), "ValidationTest")>
-    Public Property TestDate As Date?
-
-    Public Shared Function ValidationTest(Value As Date?, context As ValidationContext) As ValidationResult
-        Return ValidationResult.Success
-    End Function
 End Class
 
 Public Class Name

@@ -3,7 +3,7 @@ Imports System.ComponentModel
 Imports System.ComponentModel.DataAnnotations
 
 
-Public Class MainWindow
+Partial Public Class MainWindow
     Sub New()
 
         ' Dieser Aufruf ist für den Designer erforderlich.
@@ -12,7 +12,7 @@ Public Class MainWindow
 
 End Class
 
-Public Class Test
+Partial Public Class Test
     Implements INotifyPropertyChanged
 
     Sub New()
