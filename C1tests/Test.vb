@@ -3,9 +3,6 @@ Imports System.ComponentModel.DataAnnotations
 Imports System.Runtime.CompilerServices
 Imports System.Windows
 
-Partial Public Class MainWindow
-
-End Class
 Partial Public Class Test
     Public Sub Export()
     End Sub
